@@ -101,7 +101,7 @@ Public Class JobTests
                 Dim Said As String = Nothing
                 WhenShown(Sub(Box)
                               Said = MessageText(Box)
-                              Keys("key Return")
+                              Xdotool("key Return")
                           End Sub)
                 Click(Search.TextBox1)
                 Paste("沒有這句")
@@ -154,7 +154,7 @@ Public Class JobTests
         Run(Sub(F)
                 WhenShown(Sub(Box)
                               Said = MessageText(Box)
-                              Keys("key Return")
+                              Xdotool("key Return")
                           End Sub)
                 F.關於本程式ToolStripMenuItem.PerformClick()
             End Sub)

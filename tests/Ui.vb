@@ -84,7 +84,7 @@ Friend Module Ui
     End Sub
 
     ''' <summary>Runs xdotool with these words and waits for it.</summary>
-    Friend Sub Keys(ByVal Words As String)
+    Friend Sub Xdotool(ByVal Words As String)
         Using P As Process = Process.Start("xdotool", Words)
             P.WaitForExit()
         End Using
@@ -93,14 +93,14 @@ Friend Module Ui
     ''' <summary>Clicks (Times = 2: double-clicks) a point of Target, by default its middle.</summary>
     Friend Sub Click(ByVal Target As Control, Optional ByVal Times As Integer = 1, Optional ByVal Point As Drawing.Point? = Nothing)
         Dim At As Drawing.Point = Target.PointToScreen(If(Point, New Drawing.Point(Target.Width \ 2, Target.Height \ 2)))
-        Keys("mousemove " & At.X & " " & At.Y & " click --repeat " & Times & " --delay 100 1")
+        Xdotool("mousemove " & At.X & " " & At.Y & " click --repeat " & Times & " --delay 100 1")
         Pump()
     End Sub
 
     ''' <summary>Types a text that xdotool cannot type into Mono (CJK) by pasting it.</summary>
     Friend Sub Paste(ByVal Text As String)
         Clipboard.SetText(Text)
-        Keys("key ctrl+a ctrl+v")
+        Xdotool("key ctrl+a ctrl+v")
         Pump()
     End Sub
 
@@ -125,8 +125,8 @@ Friend Module Ui
     ''' <summary>檔案 → 載入MSG文件, with the path typed into the file dialog.</summary>
     Friend Sub LoadFile(ByVal F As NB12MSG.Form1, ByVal Path As String)
         WhenShown(Sub(Dialog)
-                      Keys("type --delay 10 " & Path)
-                      Keys("key Return")
+                      Xdotool("type --delay 10 " & Path)
+                      Xdotool("key Return")
                   End Sub)
         F.載入MSG文件.PerformClick()
         Pump()
