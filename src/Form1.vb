@@ -11,34 +11,37 @@ Public Class Form1
             Data1.Rows.Clear()
             GameLan = MMGG.讀取設定("Language")
             FileOpen(1, OpenFile1.FileName, OpenMode.Binary)
-            FileGet(1, G, 5)
-            FileGet(1, MSGCount, G + 1)
-            ' FileGet positions are 1-based. The offset table starts at G + 13 with one 4-byte
-            ' entry per message, and the text follows it at x. Example: G = 16 and MSGCount = 3
-            ' put the table at 29 to 40, so x = 41.
-            x = G + 13 + MSGCount * 4
-            Data1.Rows.Add(MSGCount)
-            ' The last table entry only holds the end offset of the final text, so its row stays
-            ' hidden and has no text.
-            Data1.Rows(MSGCount - 1).Visible = False
-            For A As Integer = 0 To MSGCount - 2
-                Data1(0, A).Value = A
-                FileGet(1, MSGIndex, 4 * A + G + 13)
-                FileGet(1, MSGIndexX, 4 * (A + 1) + G + 13)
-                ' Each length is the gap to the next offset. Offsets count from x.
-                MSGLen = MSGIndexX - MSGIndex
-                ReDim MSG(MSGLen - 1)
-                FileGet(1, MSG, G + 13 + MSGCount * 4 + MSGIndex, False, False)
-                Data1(1, A).Value = MSGIndex
-                Data1(2, A).Value = (System.Text.Encoding.GetEncoding(GameLan)).GetString(MSG)
-                ' These two names contain a character that decodes as "?", so they are restored by
-                ' hand.
-                If Data1(2, A).Value = "?原景宗" Then Data1(2, A).Value = "楮原景宗"
-                If Data1(2, A).Value = "宮本武?" Then Data1(2, A).Value = "宮本武藏"
-            Next
-            FileGet(1, MSGIndexEnd, 4 * (MSGCount - 1) + G + 13)
-            Data1(1, MSGCount - 1).Value = MSGIndexEnd
-            FileClose(1)
+            Try
+                FileGet(1, G, 5)
+                FileGet(1, MSGCount, G + 1)
+                ' FileGet positions are 1-based. The offset table starts at G + 13 with one 4-byte
+                ' entry per message, and the text follows it at x. Example: G = 16 and MSGCount = 3
+                ' put the table at 29 to 40, so x = 41.
+                x = G + 13 + MSGCount * 4
+                Data1.Rows.Add(MSGCount)
+                ' The last table entry only holds the end offset of the final text, so its row stays
+                ' hidden and has no text.
+                Data1.Rows(MSGCount - 1).Visible = False
+                For A As Integer = 0 To MSGCount - 2
+                    Data1(0, A).Value = A
+                    FileGet(1, MSGIndex, 4 * A + G + 13)
+                    FileGet(1, MSGIndexX, 4 * (A + 1) + G + 13)
+                    ' Each length is the gap to the next offset. Offsets count from x.
+                    MSGLen = MSGIndexX - MSGIndex
+                    ReDim MSG(MSGLen - 1)
+                    FileGet(1, MSG, G + 13 + MSGCount * 4 + MSGIndex, False, False)
+                    Data1(1, A).Value = MSGIndex
+                    Data1(2, A).Value = (System.Text.Encoding.GetEncoding(GameLan)).GetString(MSG)
+                    ' These two names contain a character that decodes as "?", so they are restored by
+                    ' hand.
+                    If Data1(2, A).Value = "?原景宗" Then Data1(2, A).Value = "楮原景宗"
+                    If Data1(2, A).Value = "宮本武?" Then Data1(2, A).Value = "宮本武藏"
+                Next
+                FileGet(1, MSGIndexEnd, 4 * (MSGCount - 1) + G + 13)
+                Data1(1, MSGCount - 1).Value = MSGIndexEnd
+            Finally
+                FileClose(1)
+            End Try
             儲存MSG變更.Enabled = True
             ToolStripStatusLabel1.Text = OpenFile1.FileName
         End If
@@ -55,24 +58,27 @@ Public Class Form1
         Dim newFS As New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(OpenFile1.FileName), 0, x - 1)
         My.Computer.FileSystem.WriteAllBytes(OpenFile1.FileName, newFS.ToArray, False)
         FileOpen(1, OpenFile1.FileName, OpenMode.Binary)
-        X2 = Data1.Rows(0).Cells(1).Value
-        ' Offsets are written back as stored in column 1 and are not recomputed here, so each must
-        ' match the encoded byte length of the text before it.
-        FilePut(1, X2, G + 13)
-        For A As Integer = 1 To Data1.RowCount - 1
-            X2 = Data1(1, A).Value
-            FilePut(1, X2)
-        Next
-        MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(0).Cells(2).Value)
-        FilePut(1, MSGS, x, False)
-        ' Stops before the hidden end-offset row.
-        For A As Integer = 1 To Data1.RowCount - 2
-            MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(A).Cells(2).Value)
-            FilePut(1, MSGS)
-        Next
-        ' Two zero bytes close the text block.
-        FilePut(1, CShort(0))
-        FileClose(1)
+        Try
+            X2 = Data1.Rows(0).Cells(1).Value
+            ' Offsets are written back as stored in column 1 and are not recomputed here, so each must
+            ' match the encoded byte length of the text before it.
+            FilePut(1, X2, G + 13)
+            For A As Integer = 1 To Data1.RowCount - 1
+                X2 = Data1(1, A).Value
+                FilePut(1, X2)
+            Next
+            MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(0).Cells(2).Value)
+            FilePut(1, MSGS, x, False)
+            ' Stops before the hidden end-offset row.
+            For A As Integer = 1 To Data1.RowCount - 2
+                MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(A).Cells(2).Value)
+                FilePut(1, MSGS)
+            Next
+            ' Two zero bytes close the text block.
+            FilePut(1, CShort(0))
+        Finally
+            FileClose(1)
+        End Try
     End Sub
 
     Private Sub 結束ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 結束ToolStripMenuItem.Click

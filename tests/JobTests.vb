@@ -29,6 +29,8 @@ Public Class JobTests
         WriteConfig("950", "0")
         Dim Path As String = MsgFile(950, "你好", "測試文字", "宮本武藏說話")
         Run(Sub(F)
+                ' A load that fails leaves no file open to fail the next one.
+                Assert.ThrowsAny(Of ArgumentException)(Sub() LoadFile(F, BrokenMsgFile()))
                 LoadFile(F, Path)
                 Assert.Equal({"0,0,你好", "1,4,測試文字", "2,12,宮本武藏說話", ",24,"}, Rows(F))
                 Assert.False(F.Data1.Rows(3).Visible)
@@ -75,6 +77,11 @@ Public Class JobTests
                 Assert.Equal(New Byte() {0, 0}, IO.File.ReadAllBytes(Path).Skip(44 + 18).ToArray())
                 LoadFile(F, Path)
                 Assert.Equal({"0,0,你好", "1,4,你好嗎世界", "2,14,宮本", ",18,"}, Rows(F))
+                ' Nor does a save that fails on what a failed load left.
+                Assert.ThrowsAny(Of ArgumentException)(Sub() LoadFile(F, BrokenMsgFile()))
+                Assert.ThrowsAny(Of Exception)(Sub() F.儲存MSG變更.PerformClick())
+                LoadFile(F, Path)
+                Assert.Equal("0,0,你好", Rows(F)(0))
             End Sub)
     End Sub
 

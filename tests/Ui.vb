@@ -40,6 +40,16 @@ Friend Module Ui
         Return Path
     End Function
 
+    ''' <summary>A *.n12 file whose offset table ends past the end of the file.</summary>
+    Friend Function BrokenMsgFile() As String
+        Dim Path As String = MsgFile(950, "你好", "測試")
+        Using W As New IO.FileStream(Path, IO.FileMode.Open)
+            W.Position = 36
+            W.Write(BitConverter.GetBytes(1000), 0, 4)
+        End Using
+        Return Path
+    End Function
+
     ''' <summary>
     ''' Starts the program as its Main does, with My.Application.Run on a thread of its own, where
     ''' My.Forms gives it a new Form1. Runs the test on the main window once it is up, then closes
