@@ -100,7 +100,7 @@ Public Class JobTests
                 Dim Search As NB12MSG.Form3 = NB12MSG.My.MyProject.Forms.Form3
                 Click(Search.TextBox1)
                 Paste("找到我")
-                For Each Row As Integer In {70, 3, 70}
+                For Each Row As Integer In {3, 70, 3}
                     Click(Search.Button1)
                     Assert.True(F.Data1.Rows(Row).Selected)
                     Assert.Equal(Row, F.Data1.FirstDisplayedScrollingRowIndex)
