@@ -7,7 +7,7 @@ Imports System.Text
 Public Class MSGView
     '=======================宣告讀取或寫入設定檔API
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As StringBuilder, ByVal nSize As UInt32, ByVal lpFileName As String) As UInt32
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpReturnedString As StringBuilder, ByVal lpFileName As String) As UInt32
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As StringBuilder, ByVal lpFileName As String) As UInt32
 
     Private 設定檔路徑 As String = My.Application.Info.DirectoryPath & "\Config.ini"
     Public Function 讀取設定(ByVal 項目 As String) As String
@@ -22,10 +22,10 @@ Public Class MSGView
         Dim ApplicationName As String = "GameInfo"
         Dim ReturnedString As New StringBuilder(512)
 
-        Dim nSize As UInt32 = Convert.ToUInt32(512)
+        Dim nSize As UInt32 = 512
         ' A missing key or file yields "", and values are cut to 511 characters, the buffer
         ' keeping room for the terminator.
-        Dim ret As UInt32 = Me.GetPrivateProfileString(ApplicationName, 項目, "", ReturnedString, nSize, 設定檔路徑)
+        GetPrivateProfileString(ApplicationName, 項目, "", ReturnedString, nSize, 設定檔路徑)
 
         Return ReturnedString.ToString
     End Function
@@ -34,21 +34,16 @@ Public Class MSGView
         '=======================寫入組態設定檔
         'ByVal lpApplicationName As String　　　設定檔項目的段落名稱。
         'ByVal lpKeyName As String　　　　　　 設定檔項目值的名稱。
-        'ByVal lpReturnedString As StringBuilder 希望被寫入的組態設定檔內容。
+        'ByVal lpString As StringBuilder　　　　 希望被寫入的組態設定檔內容。
 
         Dim ApplicationName As String = "GameInfo"
-        Dim ReturnedString As New StringBuilder(512)
+        Dim WrittenString As New StringBuilder(寫入值)
 
-        Dim nSize As UInt32 = Convert.ToUInt32(512)
-        ReturnedString = ReturnedString.Append(寫入值)
-
-        Dim ret As UInt32 = Me.WritePrivateProfileString(ApplicationName, 項目, ReturnedString, 設定檔路徑)
+        WritePrivateProfileString(ApplicationName, 項目, WrittenString, 設定檔路徑)
     End Sub
 
     Public Function SC2TC(ByVal InputSC As String) As String
-        Dim OutputTC As String
         ' 2052 is the Chinese (PRC) locale ID, the source locale for this conversion.
-        OutputTC = StrConv(InputSC, VbStrConv.TraditionalChinese, 2052)
-        Return OutputTC
+        Return StrConv(InputSC, VbStrConv.TraditionalChinese, 2052)
     End Function
 End Class
