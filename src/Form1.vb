@@ -1,6 +1,6 @@
 Public Class Form1
     Dim MSGFile As String
-    Dim MMGG As New MSGView
+    Dim Config As New MSGView
     Dim MSG() As Byte
     Dim x As Integer
     Dim GameLan As Integer
@@ -9,7 +9,7 @@ Public Class Form1
     Private Sub 載入MSG文件_Click(sender As Object, e As EventArgs) Handles 載入MSG文件.Click
         If OpenFile1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Data1.Rows.Clear()
-            GameLan = MMGG.讀取設定("Language")
+            GameLan = Config.讀取設定("Language")
             FileOpen(1, OpenFile1.FileName, OpenMode.Binary)
             Try
                 FileGet(1, G, 5)
@@ -52,7 +52,7 @@ Public Class Form1
         Dim WO As String = OpenFile1.FileName & ".bak"
         ' The backup is taken before the truncation below.
         FileCopy(OpenFile1.FileName, WO)
-        GameLan = MMGG.讀取設定("Language")
+        GameLan = Config.讀取設定("Language")
         ' Keeps only the first x - 1 bytes, the header and offset table, and drops all old text. x
         ' and G come from the last load.
         Dim newFS As New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(OpenFile1.FileName), 0, x - 1)
@@ -88,20 +88,20 @@ Public Class Form1
     Private Sub 中文版ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 中文版ToolStripMenuItem.Click
         中文版ToolStripMenuItem.Checked = True
         日文版ToolStripMenuItem.Checked = False
-        MMGG.寫入設定("Language", "950")
+        Config.寫入設定("Language", "950")
     End Sub
 
     Private Sub 日文版ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 日文版ToolStripMenuItem.Click
         日文版ToolStripMenuItem.Checked = True
         中文版ToolStripMenuItem.Checked = False
-        MMGG.寫入設定("Language", "932")
+        Config.寫入設定("Language", "932")
     End Sub
 
     Private Sub 自動字元轉換ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 自動字元轉換ToolStripMenuItem.Click
         If 自動字元轉換ToolStripMenuItem.Checked = True Then
-            MMGG.寫入設定("AutoConvert", "1")
+            Config.寫入設定("AutoConvert", "1")
         Else
-            MMGG.寫入設定("AutoConvert", "0")
+            Config.寫入設定("AutoConvert", "0")
         End If
     End Sub
 
@@ -121,12 +121,12 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If MMGG.讀取設定("Language") = 950 Then
+        If Config.讀取設定("Language") = 950 Then
             中文版ToolStripMenuItem.Checked = True
         Else
             日文版ToolStripMenuItem.Checked = True
         End If
-        If MMGG.讀取設定("AutoConvert") = 1 Then
+        If Config.讀取設定("AutoConvert") = 1 Then
             自動字元轉換ToolStripMenuItem.Checked = True
         Else
             自動字元轉換ToolStripMenuItem.Checked = False

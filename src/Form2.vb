@@ -1,5 +1,5 @@
 Public Class Form2
-    Private MMGG As New MSGView
+    Private Config As New MSGView
     Private GameLan As Integer
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -12,10 +12,10 @@ Public Class Form2
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        GameLan = MMGG.讀取設定("Language")
+        GameLan = Config.讀取設定("Language")
 
-        If MMGG.讀取設定("AutoConvert") = 1 Then
-            Dim ZZ As String = MMGG.SC2TC(TextBox1.Text)
+        If Config.讀取設定("AutoConvert") = 1 Then
+            Dim ZZ As String = Config.SC2TC(TextBox1.Text)
             Label4.Text = System.Text.Encoding.GetEncoding(GameLan).GetBytes(ZZ).Length
             ' The code page round trip shows characters it cannot encode as they will be stored.
             TextBox2.Text = System.Text.Encoding.GetEncoding(GameLan).GetString(System.Text.Encoding.GetEncoding(GameLan).GetBytes(ZZ))
@@ -26,7 +26,7 @@ Public Class Form2
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        GameLan = MMGG.讀取設定("Language")
+        GameLan = Config.讀取設定("Language")
         ' Saves the preview, i.e. the converted, round-tripped text.
         Form1.Data1.Item(2, Form1.Data1.CurrentCellAddress.Y).Value = TextBox2.Text
         ' E.g. 10 bytes before, 14 now: X = 4 is added to column 1 of every later row.
