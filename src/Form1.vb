@@ -1,43 +1,42 @@
 Public Class Form1
-    Dim MSGFile As String
     Dim Config As New MSGView
     Dim MSG() As Byte
-    Dim x As Integer
+    Dim TextStart As Integer
     Dim GameLan As Integer
-    Dim G As Integer
-    Dim MSGCount As Integer, MSGLen As Integer, MSGIndex As Integer, MSGIndexX As Integer, MSGIndexEnd As Integer
+    Dim HeaderOffset As Integer
+    Dim MSGCount As Integer, MSGLen As Integer, MSGIndex As Integer, NextMSGIndex As Integer, MSGIndexEnd As Integer
     Private Sub 載入MSG文件_Click(sender As Object, e As EventArgs) Handles 載入MSG文件.Click
         If OpenFile1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Data1.Rows.Clear()
             GameLan = Config.讀取設定("Language")
             FileOpen(1, OpenFile1.FileName, OpenMode.Binary)
             Try
-                FileGet(1, G, 5)
-                FileGet(1, MSGCount, G + 1)
-                ' FileGet positions are 1-based. The offset table starts at G + 13 with one 4-byte
-                ' entry per message, and the text follows it at x. Example: G = 16 and MSGCount = 3
-                ' put the table at 29 to 40, so x = 41.
-                x = G + 13 + MSGCount * 4
+                FileGet(1, HeaderOffset, 5)
+                FileGet(1, MSGCount, HeaderOffset + 1)
+                ' FileGet positions are 1-based. The offset table starts at HeaderOffset + 13 with one
+                ' 4-byte entry per message, and the text follows it at TextStart. Example: HeaderOffset
+                ' = 16 and MSGCount = 3 put the table at 29 to 40, so TextStart = 41.
+                TextStart = HeaderOffset + 13 + MSGCount * 4
                 Data1.Rows.Add(MSGCount)
                 ' The last table entry only holds the end offset of the final text, so its row stays
                 ' hidden and has no text.
                 Data1.Rows(MSGCount - 1).Visible = False
                 For A As Integer = 0 To MSGCount - 2
                     Data1(0, A).Value = A
-                    FileGet(1, MSGIndex, 4 * A + G + 13)
-                    FileGet(1, MSGIndexX, 4 * (A + 1) + G + 13)
-                    ' Each length is the gap to the next offset. Offsets count from x.
-                    MSGLen = MSGIndexX - MSGIndex
+                    FileGet(1, MSGIndex, 4 * A + HeaderOffset + 13)
+                    FileGet(1, NextMSGIndex, 4 * (A + 1) + HeaderOffset + 13)
+                    ' Each length is the gap to the next offset. Offsets count from TextStart.
+                    MSGLen = NextMSGIndex - MSGIndex
                     ReDim MSG(MSGLen - 1)
-                    FileGet(1, MSG, G + 13 + MSGCount * 4 + MSGIndex, False, False)
+                    FileGet(1, MSG, TextStart + MSGIndex, False, False)
                     Data1(1, A).Value = MSGIndex
-                    Data1(2, A).Value = (System.Text.Encoding.GetEncoding(GameLan)).GetString(MSG)
+                    Data1(2, A).Value = System.Text.Encoding.GetEncoding(GameLan).GetString(MSG)
                     ' These two names contain a character that decodes as "?", so they are restored by
                     ' hand.
                     If Data1(2, A).Value = "?原景宗" Then Data1(2, A).Value = "楮原景宗"
                     If Data1(2, A).Value = "宮本武?" Then Data1(2, A).Value = "宮本武藏"
                 Next
-                FileGet(1, MSGIndexEnd, 4 * (MSGCount - 1) + G + 13)
+                FileGet(1, MSGIndexEnd, 4 * (MSGCount - 1) + HeaderOffset + 13)
                 Data1(1, MSGCount - 1).Value = MSGIndexEnd
             Finally
                 FileClose(1)
@@ -48,30 +47,30 @@ Public Class Form1
     End Sub
 
     Private Sub 儲存MSG變更_Click(sender As Object, e As EventArgs) Handles 儲存MSG變更.Click
-        Dim MSGS() As Byte, X2 As Integer
-        Dim WO As String = OpenFile1.FileName & ".bak"
+        Dim MSGS() As Byte, Offset As Integer
+        Dim BakFile As String = OpenFile1.FileName & ".bak"
         ' The backup is taken before the truncation below.
-        FileCopy(OpenFile1.FileName, WO)
+        FileCopy(OpenFile1.FileName, BakFile)
         GameLan = Config.讀取設定("Language")
-        ' Keeps only the first x - 1 bytes, the header and offset table, and drops all old text. x
-        ' and G come from the last load.
-        Dim newFS As New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(OpenFile1.FileName), 0, x - 1)
+        ' Keeps only the first TextStart - 1 bytes, the header and offset table, and drops all old
+        ' text. TextStart and HeaderOffset come from the last load.
+        Dim newFS As New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(OpenFile1.FileName), 0, TextStart - 1)
         My.Computer.FileSystem.WriteAllBytes(OpenFile1.FileName, newFS.ToArray, False)
         FileOpen(1, OpenFile1.FileName, OpenMode.Binary)
         Try
-            X2 = Data1.Rows(0).Cells(1).Value
+            Offset = Data1.Rows(0).Cells(1).Value
             ' Offsets are written back as stored in column 1 and are not recomputed here, so each must
             ' match the encoded byte length of the text before it.
-            FilePut(1, X2, G + 13)
+            FilePut(1, Offset, HeaderOffset + 13)
             For A As Integer = 1 To Data1.RowCount - 1
-                X2 = Data1(1, A).Value
-                FilePut(1, X2)
+                Offset = Data1(1, A).Value
+                FilePut(1, Offset)
             Next
-            MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(0).Cells(2).Value)
-            FilePut(1, MSGS, x, False)
+            MSGS = System.Text.Encoding.GetEncoding(GameLan).GetBytes(Data1.Rows(0).Cells(2).Value)
+            FilePut(1, MSGS, TextStart, False)
             ' Stops before the hidden end-offset row.
             For A As Integer = 1 To Data1.RowCount - 2
-                MSGS = (System.Text.Encoding.GetEncoding(GameLan)).GetBytes(Data1.Rows(A).Cells(2).Value)
+                MSGS = System.Text.Encoding.GetEncoding(GameLan).GetBytes(Data1.Rows(A).Cells(2).Value)
                 FilePut(1, MSGS)
             Next
             ' Two zero bytes close the text block.
@@ -112,8 +111,8 @@ Public Class Form1
     End Sub
 
     Private Sub 使用說明ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 使用說明ToolStripMenuItem.Click
-        Dim ES As String = "Notepad " & My.Application.Info.DirectoryPath & "\ReadMe.txt"
-        Shell(ES, AppWinStyle.NormalFocus)
+        Dim CommandLine As String = "Notepad " & My.Application.Info.DirectoryPath & "\ReadMe.txt"
+        Shell(CommandLine, AppWinStyle.NormalFocus)
     End Sub
 
     Private Sub 關於本程式ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 關於本程式ToolStripMenuItem.Click
