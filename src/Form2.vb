@@ -15,10 +15,10 @@ Public Class Form2
         GameLan = Config.讀取設定("Language")
 
         If Config.讀取設定("AutoConvert") = 1 Then
-            Dim ZZ As String = Config.SC2TC(TextBox1.Text)
-            Label4.Text = System.Text.Encoding.GetEncoding(GameLan).GetBytes(ZZ).Length
+            Dim Converted As String = Config.SC2TC(TextBox1.Text)
+            Label4.Text = System.Text.Encoding.GetEncoding(GameLan).GetBytes(Converted).Length
             ' The code page round trip shows characters it cannot encode as they will be stored.
-            TextBox2.Text = System.Text.Encoding.GetEncoding(GameLan).GetString(System.Text.Encoding.GetEncoding(GameLan).GetBytes(ZZ))
+            TextBox2.Text = System.Text.Encoding.GetEncoding(GameLan).GetString(System.Text.Encoding.GetEncoding(GameLan).GetBytes(Converted))
         Else
             Label4.Text = System.Text.Encoding.GetEncoding(GameLan).GetBytes(TextBox1.Text).Length
             TextBox2.Text = System.Text.Encoding.GetEncoding(GameLan).GetString(System.Text.Encoding.GetEncoding(GameLan).GetBytes(TextBox1.Text))
@@ -29,10 +29,10 @@ Public Class Form2
         GameLan = Config.讀取設定("Language")
         ' Saves the preview, i.e. the converted, round-tripped text.
         Form1.Data1.Item(2, Form1.Data1.CurrentCellAddress.Y).Value = TextBox2.Text
-        ' E.g. 10 bytes before, 14 now: X = 4 is added to column 1 of every later row.
-        Dim X As Integer = Label4.Text - Label2.Text
-        For Y As Integer = Form1.Data1.CurrentCellAddress.Y + 1 To (Form1.Data1.RowCount) - 1
-            Form1.Data1.Item(1, Y).Value += X
+        ' E.g. 10 bytes before, 14 now: Growth = 4 is added to column 1 of every later row.
+        Dim Growth As Integer = Label4.Text - Label2.Text
+        For Y As Integer = Form1.Data1.CurrentCellAddress.Y + 1 To Form1.Data1.RowCount - 1
+            Form1.Data1.Item(1, Y).Value += Growth
         Next
         Close()
     End Sub
