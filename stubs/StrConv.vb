@@ -16,15 +16,15 @@ Module OpenCCStrConv
 
     Public Function StrConv(ByVal str As String, ByVal Conversion As VbStrConv, ByVal LocaleID As Integer) As String
         Dim Input() As Byte = Text.Encoding.UTF8.GetBytes(str)
-        Dim OD As IntPtr = opencc_open("s2t.json")
-        If OD = New IntPtr(-1) Then Throw New InvalidOperationException("OpenCC cannot open s2t.json")
-        Dim Converted As IntPtr = opencc_convert_utf8(OD, Input, New UIntPtr(CUInt(Input.Length)))
+        Dim Converter As IntPtr = opencc_open("s2t.json")
+        If Converter = New IntPtr(-1) Then Throw New InvalidOperationException("OpenCC cannot open s2t.json")
+        Dim Converted As IntPtr = opencc_convert_utf8(Converter, Input, New UIntPtr(CUInt(Input.Length)))
         Dim Output As New IO.MemoryStream
         Do Until Marshal.ReadByte(Converted, CInt(Output.Length)) = 0
             Output.WriteByte(Marshal.ReadByte(Converted, CInt(Output.Length)))
         Loop
         opencc_convert_utf8_free(Converted)
-        opencc_close(OD)
+        opencc_close(Converter)
         Return Text.Encoding.UTF8.GetString(Output.ToArray)
     End Function
 End Module

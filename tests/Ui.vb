@@ -18,8 +18,9 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Writes a *.n12 file as Form1 reads it: G = 16 at position 5, the count at G + 1, the offset
-    ''' table at G + 13 (its last entry the end offset), then the texts and two zero bytes.
+    ''' Writes a *.n12 file as Form1 reads it: HeaderOffset = 16 at position 5, the count at
+    ''' HeaderOffset + 1, the offset table at HeaderOffset + 13 (its last entry the end offset), then
+    ''' the texts and two zero bytes.
     ''' </summary>
     Friend Function MsgFile(ByVal CodePage As Integer, ByVal ParamArray Texts() As String) As String
         Dim Path As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".n12")
