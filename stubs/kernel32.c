@@ -44,12 +44,13 @@ static void parse(char *line, char **section, char **key, char **value)
 unsigned int GetPrivateProfileStringA(const char *app, const char *key, const char *def,
                                       char *ret, unsigned int size, const char *file)
 {
-    FILE *f = open_ini(file, "r");
+    FILE *f;
     char line[4096], *sec, *k, *v;
     const char *found = def ? def : "";
     int in_app = 0;
     size_t n;
     if (size == 0) return 0;
+    f = open_ini(file, "r");
     while (f && fgets(line, sizeof line, f)) {
         parse(line, &sec, &k, &v);
         if (sec) in_app = strcasecmp(sec, app) == 0;
