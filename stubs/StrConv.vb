@@ -19,12 +19,14 @@ Module OpenCCStrConv
         Dim Converter As IntPtr = opencc_open("s2t.json")
         If Converter = New IntPtr(-1) Then Throw New InvalidOperationException("OpenCC cannot open s2t.json")
         Dim Converted As IntPtr = opencc_convert_utf8(Converter, Input, New UIntPtr(CUInt(Input.Length)))
-        Dim Output As New IO.MemoryStream
-        Do Until Marshal.ReadByte(Converted, CInt(Output.Length)) = 0
-            Output.WriteByte(Marshal.ReadByte(Converted, CInt(Output.Length)))
+        Dim Length As Integer = 0
+        Do Until Marshal.ReadByte(Converted, Length) = 0
+            Length += 1
         Loop
+        Dim Output(Length - 1) As Byte
+        Marshal.Copy(Converted, Output, 0, Length)
         opencc_convert_utf8_free(Converted)
         opencc_close(Converter)
-        Return Text.Encoding.UTF8.GetString(Output.ToArray)
+        Return Text.Encoding.UTF8.GetString(Output)
     End Function
 End Module
